@@ -1,0 +1,77 @@
+Imports Microsoft.Win32
+Imports System.Runtime.InteropServices
+Imports System.IO
+
+''' <summary>
+''' Converts each PDF in a chosen folder into TIFF page images by running Ghostscript once per file.
+''' The folder button fills the path box, and Convert disables input, calls Convert2Tiff for each
+''' PDF, then restores the controls. Work runs on the UI thread, so Refresh calls repaint the status
+''' label between files.
+''' </summary>
+Public Class pdf2tiff
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Button1.Enabled = False
+        TextBox1.Enabled = False
+        Panel1.Visible = True
+        lblConverting.Visible = True
+        Me.Refresh()
+
+        ' loop through all files in the folder
+        Dim di As New IO.DirectoryInfo(Trim(TextBox1.Text & "\"))
+        For Each fi As IO.FileInfo In di.GetFiles()
+            Dim filePath As String = fi.FullName
+            ' Lowercasing first makes the extension test case-insensitive.
+            If filePath.ToLower.EndsWith(".pdf") Then ' only PDFs
+                ' Mid is 1-based, so LastIndexOf plus 2 starts just after the last backslash,
+                ' leaving only the file name, cut to 100 characters.
+                lblConverting.Text = Trim(Mid(filePath, (filePath.LastIndexOf("\") + 2), 100))
+                ' Ghostscript replaces %04d with the page number, so "a.pdf" yields
+                ' "a.pdf.pg0001.tiff", "a.pdf.pg0002.tiff" and so on.
+                Convert2Tiff(filePath.ToString, filePath.ToString + ".pg%04d.tiff")
+                Me.Refresh()
+            End If
+        Next
+
+        lblConverting.Visible = False
+        Panel1.Visible = False
+        Button1.Enabled = True
+        TextBox1.Enabled = True
+        Me.Refresh()
+    End Sub
+
+    Private Sub Convert2Tiff(ByVal pdf As String, ByVal tiff As String)
+
+        ' get the folder of the application exe
+        Dim exeName As String = Application.ExecutablePath
+        exeName = Mid(exeName, 1, exeName.LastIndexOf("\"))
+
+        ' set up tif conversion parameters
+        Dim ghost_par1 As String = "-dNOPAUSE -q -sDEVICE=tifflzw -dBATCH -r300x300 -dNOTRANSPARENCY -dNOCIE"
+        Dim ghost_par3 As String = """" & "-IC:\LANMELIN_PDF\gs8.56\lib;C:\LANMELIN_PDF\fonts;C:\LANMELIN_PDF\gs8.56\Resource" & """"
+        Dim ghost_prog As String = "C:\LANMELIN_PDF\gs8.56\bin\gswin32c.exe " & ghost_par1 & " " & ghost_par3 & " "
+
+        ' Quoting both paths keeps folder or file names with spaces as single arguments.
+        Dim strcmd As String = Trim(ghost_prog) & " -sOutputFile=""" & Trim(tiff) & """ """ & Trim(pdf) & """"
+
+        ' Shell blocks for at most 15000 ms, and after that the loop continues while Ghostscript
+        ' may still be running.
+        Dim p As Integer = Shell(strcmd, AppWinStyle.Hide, True, 15000)
+
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFolder.Click
+        ' pick folder
+        Dim dialog As New FolderBrowserDialog()
+        dialog.RootFolder = Environment.SpecialFolder.MyComputer
+        If dialog.ShowDialog() = DialogResult.OK Then
+            TextBox1.Text = dialog.SelectedPath
+        End If
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        TextBox1.Text = "C:\"
+        Panel1.Visible = False
+    End Sub
+
+End Class
