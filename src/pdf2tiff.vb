@@ -23,9 +23,9 @@ Public Class pdf2tiff
             Dim filePath As String = fi.FullName
             ' Lowercasing first makes the extension test case-insensitive.
             If filePath.ToLower.EndsWith(".pdf") Then ' only PDFs
-                ' Mid is 1-based, so LastIndexOf plus 2 starts just after the last backslash,
+                ' Mid is 1-based, so LastIndexOf plus 2 starts just after the last directory separator,
                 ' leaving only the file name, cut to 100 characters.
-                lblConverting.Text = Trim(Mid(filePath, (filePath.LastIndexOf("\") + 2), 100))
+                lblConverting.Text = Trim(Mid(filePath, (filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2), 100))
                 ' Ghostscript replaces %04d with the page number, so "a.pdf" yields
                 ' "a.pdf.pg0001.tiff", "a.pdf.pg0002.tiff" and so on.
                 Convert2Tiff(filePath.ToString, filePath.ToString + ".pg%04d.tiff")
@@ -44,12 +44,12 @@ Public Class pdf2tiff
 
         ' get the folder of the application exe
         Dim exeName As String = Application.ExecutablePath
-        exeName = Mid(exeName, 1, exeName.LastIndexOf("\"))
+        exeName = Mid(exeName, 1, exeName.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
         ' set up tif conversion parameters
         Dim ghost_par1 As String = "-dNOPAUSE -q -sDEVICE=tifflzw -dBATCH -r300x300 -dNOTRANSPARENCY -dNOCIE"
         Dim ghost_par3 As String = """" & "-IC:\LANMELIN_PDF\gs8.56\lib;C:\LANMELIN_PDF\fonts;C:\LANMELIN_PDF\gs8.56\Resource" & """"
-        Dim ghost_prog As String = "C:\LANMELIN_PDF\gs8.56\bin\gswin32c.exe " & ghost_par1 & " " & ghost_par3 & " "
+        Dim ghost_prog As String = System.Configuration.ConfigurationManager.AppSettings("Ghostscript") & " " & ghost_par1 & " " & ghost_par3 & " "
 
         ' Quoting both paths keeps folder or file names with spaces as single arguments.
         Dim strcmd As String = Trim(ghost_prog) & " -sOutputFile=""" & Trim(tiff) & """ """ & Trim(pdf) & """"

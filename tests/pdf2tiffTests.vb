@@ -1,6 +1,6 @@
 ''' <summary>
-''' Drives the form as the program starts it: its load and the folder button with the real folder
-''' dialog.
+''' Drives the form as the program starts it: its load, the folder button with the real folder
+''' dialog, and Convert with the real Ghostscript named in src/App.config.
 ''' </summary>
 Public Class pdf2tiffTests
 
@@ -24,6 +24,30 @@ Public Class pdf2tiffTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ConvertWritesTiffPagesBesideEachPdfAndSkipsOtherFiles()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(folder)
+        MakePdf(IO.Path.Combine(folder, "a.pdf"), 2)
+        MakePdf(IO.Path.Combine(folder, "B Report.PDF"), 1)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "notes.txt"), "not a PDF")
+        Using form As New pdf2tiff()
+            form.Show()
+            form.TextBox1.Text = folder
+            form.Button1.PerformClick()
+            For Each page As String In {"a.pdf.pg0001.tiff", "a.pdf.pg0002.tiff", "B Report.PDF.pg0001.tiff"}
+                ' "II*" and a zero byte begin a little-endian TIFF.
+                Assert.Equal(New Byte() {&H49, &H49, &H2A, 0}, IO.File.ReadAllBytes(IO.Path.Combine(folder, page)).Take(4).ToArray())
+            Next
+            ' The three files made above and the three pages: nothing for notes.txt.
+            Assert.Equal(6, IO.Directory.GetFiles(folder).Length)
+            Assert.Contains(form.lblConverting.Text, {"a.pdf", "B Report.PDF"})
+            Assert.True(form.Button1.Enabled)
+            Assert.True(form.TextBox1.Enabled)
+        End Using
+        IO.Directory.Delete(folder, True)
+    End Sub
+
     ' Clicks "<"; once its dialog is open, a timer selects the file system's root in the dialog's
     ' tree and presses the button named buttonText, which closes the dialog and ends the click.
     Private Shared Sub PickRootInFolderDialog(form As pdf2tiff, buttonText As String)
@@ -40,6 +64,11 @@ Public Class pdf2tiffTests
         timer.Start()
         form.ButtonFolder.PerformClick()
         timer.Dispose()
+    End Sub
+
+    Private Shared Sub MakePdf(path As String, pages As Integer)
+        Dim showpages As String = String.Join(" ", Enumerable.Repeat("showpage", pages))
+        Process.Start("gs", "-q -sDEVICE=pdfwrite -o """ & path & """ -c """ & showpages & """").WaitForExit()
     End Sub
 
 End Class
