@@ -5,8 +5,8 @@ Imports System.IO
 ''' <summary>
 ''' Converts each PDF in a chosen folder into TIFF page images by running Ghostscript once per file.
 ''' The folder button fills the path box, and Convert disables input, calls Convert2Tiff for each
-''' PDF, then restores the controls. Work runs on the UI thread, so Refresh calls repaint the status
-''' label between files.
+''' PDF, then restores the controls. Work runs on the UI thread, so Refresh and DoEvents calls
+''' repaint the status label between files.
 ''' </summary>
 Public Class pdf2tiff
 
@@ -16,6 +16,7 @@ Public Class pdf2tiff
         Panel1.Visible = True
         lblConverting.Visible = True
         Me.Refresh()
+        Application.DoEvents()
 
         ' loop through all files in the folder
         Dim di As New IO.DirectoryInfo(Trim(TextBox1.Text & "\"))
@@ -30,6 +31,7 @@ Public Class pdf2tiff
                 ' "a.pdf.pg0001.tiff", "a.pdf.pg0002.tiff" and so on.
                 Convert2Tiff(filePath.ToString, filePath.ToString + ".pg%04d.tiff")
                 Me.Refresh()
+                Application.DoEvents()
             End If
         Next
 
