@@ -18,28 +18,33 @@ Public Class pdf2tiff
         Me.Refresh()
         Application.DoEvents()
 
-        ' loop through all files in the folder
-        Dim di As New IO.DirectoryInfo(Trim(TextBox1.Text & "\"))
-        For Each fi As IO.FileInfo In di.GetFiles()
-            Dim filePath As String = fi.FullName
-            ' Lowercasing first makes the extension test case-insensitive.
-            If filePath.ToLower.EndsWith(".pdf") Then ' only PDFs
-                ' Mid is 1-based, so LastIndexOf plus 2 starts just after the last directory separator,
-                ' leaving only the file name, cut to 100 characters.
-                lblConverting.Text = Trim(Mid(filePath, (filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2), 100))
-                ' Ghostscript replaces %04d with the page number, so "a.pdf" yields
-                ' "a.pdf.pg0001.tiff", "a.pdf.pg0002.tiff" and so on.
-                Convert2Tiff(filePath.ToString, filePath.ToString + ".pg%04d.tiff")
-                Me.Refresh()
-                Application.DoEvents()
-            End If
-        Next
-
-        lblConverting.Visible = False
-        Panel1.Visible = False
-        Button1.Enabled = True
-        TextBox1.Enabled = True
-        Me.Refresh()
+        Try
+            ' loop through all files in the folder
+            Dim di As New IO.DirectoryInfo(Trim(TextBox1.Text & "\"))
+            For Each fi As IO.FileInfo In di.GetFiles()
+                Dim filePath As String = fi.FullName
+                ' Lowercasing first makes the extension test case-insensitive.
+                If filePath.ToLower.EndsWith(".pdf") Then ' only PDFs
+                    ' Mid is 1-based, so LastIndexOf plus 2 starts just after the last directory separator,
+                    ' leaving only the file name, cut to 100 characters.
+                    lblConverting.Text = Trim(Mid(filePath, (filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2), 100))
+                    ' Ghostscript replaces %04d with the page number, so "a.pdf" yields
+                    ' "a.pdf.pg0001.tiff", "a.pdf.pg0002.tiff" and so on.
+                    Convert2Tiff(filePath.ToString, filePath.ToString + ".pg%04d.tiff")
+                    Me.Refresh()
+                    Application.DoEvents()
+                End If
+            Next
+        Catch ex As Exception
+            ' A missing folder or converter ends the run with a message; Finally restores the controls.
+            MessageBox.Show(ex.Message, Me.Text)
+        Finally
+            lblConverting.Visible = False
+            Panel1.Visible = False
+            Button1.Enabled = True
+            TextBox1.Enabled = True
+            Me.Refresh()
+        End Try
     End Sub
 
     Private Sub Convert2Tiff(ByVal pdf As String, ByVal tiff As String)
@@ -56,9 +61,8 @@ Public Class pdf2tiff
         ' Quoting both paths keeps folder or file names with spaces as single arguments.
         Dim strcmd As String = Trim(ghost_prog) & " -sOutputFile=""" & Trim(tiff) & """ """ & Trim(pdf) & """"
 
-        ' Shell blocks for at most 15000 ms, and after that the loop continues while Ghostscript
-        ' may still be running.
-        Dim p As Integer = Shell(strcmd, AppWinStyle.Hide, True, 15000)
+        ' Shell blocks until Ghostscript ends, so the next file starts only after this one is written.
+        Dim p As Integer = Shell(strcmd, AppWinStyle.Hide, True)
 
     End Sub
 

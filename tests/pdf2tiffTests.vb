@@ -17,9 +17,9 @@ Public Class pdf2tiffTests
     Public Sub FolderButtonKeepsPathOnCancelAndTakesFolderOnOk()
         Using form As New pdf2tiff()
             form.Show()
-            PickRootInFolderDialog(form, "Cancel")
+            ClickAndPressInDialog(form, form.ButtonFolder, "Cancel", AddressOf SelectRoot)
             Assert.Equal("C:\", form.TextBox1.Text)
-            PickRootInFolderDialog(form, "OK")
+            ClickAndPressInDialog(form, form.ButtonFolder, "OK", AddressOf SelectRoot)
             Assert.Equal("/", form.TextBox1.Text)
         End Using
     End Sub
@@ -44,26 +44,40 @@ Public Class pdf2tiffTests
             Assert.Contains(form.lblConverting.Text, {"a.pdf", "B Report.PDF"})
             Assert.True(form.Button1.Enabled)
             Assert.True(form.TextBox1.Enabled)
+            ' A folder that does not exist: a message tells so, and the controls come back.
+            form.TextBox1.Text = IO.Path.Combine(folder, "missing")
+            Assert.Equal(form.Text, ClickAndPressInDialog(form, form.Button1, "OK"))
+            Assert.True(form.Button1.Enabled)
+            Assert.True(form.TextBox1.Enabled)
         End Using
         IO.Directory.Delete(folder, True)
     End Sub
 
-    ' Clicks "<"; once its dialog is open, a timer selects the file system's root in the dialog's
-    ' tree and presses the button named buttonText, which closes the dialog and ends the click.
-    Private Shared Sub PickRootInFolderDialog(form As pdf2tiff, buttonText As String)
+    ' Clicks button; once the dialog that it opens is up, a timer hands the dialog to prepare, if
+    ' given, and presses the dialog's button named buttonText, which closes it and ends the click.
+    ' Returns the dialog's title, or Nothing when no dialog opened.
+    Private Shared Function ClickAndPressInDialog(form As pdf2tiff, button As Button, buttonText As String, Optional prepare As Action(Of Form) = Nothing) As String
+        Dim title As String = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
                 Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form)
                 If dialog Is Nothing Then Return
                 timer.Stop()
-                Dim tree As TreeView = dialog.Controls.OfType(Of TreeView)().Single()
-                tree.SelectedNode = tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) "/".Equals(n.Tag))
+                title = dialog.Text
+                If prepare IsNot Nothing Then prepare(dialog)
                 dialog.Controls.OfType(Of Button)().Single(Function(b) b.Text = buttonText).PerformClick()
             End Sub
         timer.Start()
-        form.ButtonFolder.PerformClick()
+        button.PerformClick()
         timer.Dispose()
+        Return title
+    End Function
+
+    ' Selects the file system's root in the folder dialog's tree.
+    Private Shared Sub SelectRoot(dialog As Form)
+        Dim tree As TreeView = dialog.Controls.OfType(Of TreeView)().Single()
+        tree.SelectedNode = tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) "/".Equals(n.Tag))
     End Sub
 
     Private Shared Sub MakePdf(path As String, pages As Integer)
