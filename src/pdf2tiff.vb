@@ -30,7 +30,7 @@ Public Class pdf2tiff
                     lblConverting.Text = Trim(Mid(filePath, (filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 2), 100))
                     ' Ghostscript replaces %04d with the page number, so "a.pdf" yields
                     ' "a.pdf.pg0001.tiff", "a.pdf.pg0002.tiff" and so on.
-                    Convert2Tiff(filePath.ToString, filePath.ToString + ".pg%04d.tiff")
+                    Convert2Tiff(filePath, filePath + ".pg%04d.tiff")
                     Me.Refresh()
                     Application.DoEvents()
                 End If
@@ -49,10 +49,6 @@ Public Class pdf2tiff
 
     Private Sub Convert2Tiff(ByVal pdf As String, ByVal tiff As String)
 
-        ' get the folder of the application exe
-        Dim exeName As String = Application.ExecutablePath
-        exeName = Mid(exeName, 1, exeName.LastIndexOf(IO.Path.DirectorySeparatorChar))
-
         ' set up tif conversion parameters
         Dim ghost_par1 As String = "-dNOPAUSE -q -sDEVICE=tifflzw -dBATCH -r300x300 -dNOTRANSPARENCY -dNOCIE"
         Dim ghost_par3 As String = """" & "-IC:\LANMELIN_PDF\gs8.56\lib;C:\LANMELIN_PDF\fonts;C:\LANMELIN_PDF\gs8.56\Resource" & """"
@@ -62,7 +58,7 @@ Public Class pdf2tiff
         Dim strcmd As String = Trim(ghost_prog) & " -sOutputFile=""" & Trim(tiff) & """ """ & Trim(pdf) & """"
 
         ' Shell blocks until Ghostscript ends, so the next file starts only after this one is written.
-        Dim p As Integer = Shell(strcmd, AppWinStyle.Hide, True)
+        Shell(strcmd, AppWinStyle.Hide, True)
 
     End Sub
 
